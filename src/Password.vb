@@ -19,13 +19,12 @@ Namespace Passwordstate
         End Function
 
         Public Shared Sub UpdateLinkedURL(ByVal LinkedURLID As Integer, ByVal URL As String, ByVal WebUser_ID As String, ByVal WebPassword_ID As String)
-            Using cmd As MySqlCommand = NewCommand("UPDATE LinkedURLs SET URL = @URL, WebUser_ID = @WebUser_ID, WebPassword_ID = @WebPassword_ID WHERE LinkedURLID = @LinkedURLID", LinkedURLID)
+            Using cmd As MySqlCommand = NewCommand("UPDATE LinkedURLs SET URL = @URL, WebUser_ID = @WebUser_ID, WebPassword_ID = @WebPassword_ID WHERE LinkedURLID = @LinkedURLID", LinkedURLID), conn As MySqlConnection = cmd.Connection
                 cmd.Parameters.AddWithValue("@URL", URL)
                 cmd.Parameters.AddWithValue("@WebUser_ID", WebUser_ID)
                 cmd.Parameters.AddWithValue("@WebPassword_ID", WebPassword_ID)
-                cmd.Connection.Open()
+                conn.Open()
                 cmd.ExecuteNonQuery()
-                cmd.Connection.Close()
             End Using
         End Sub
 
