@@ -32,13 +32,12 @@ Partial Class passwords_shared_editlinkedurl
 #Region " Populate Record "
     Public Sub PopulateFields()
 
-        Dim sErrorMsg As String = ""
-        Dim dt As New DataTable
+        Dim dt As DataTable
 
         dt = Password.QueryLinkedURL(Request.QueryString("LinkedURLID"))
 
         If dt.Rows.Count = 0 Then
-            System.Web.HttpContext.Current.Session("FunctionCall") = "Page = " + Page.Request.Url.AbsolutePath + ", Method = " + System.Reflection.MethodBase.GetCurrentMethod().Name.ToString
+            System.Web.HttpContext.Current.Session("FunctionCall") = "Page = " + Page.Request.Url.AbsolutePath + ", Method = " + System.Reflection.MethodBase.GetCurrentMethod().Name
             Response.Redirect("/error/recordnotfound.aspx", False)
         Else
 
@@ -60,8 +59,7 @@ Partial Class passwords_shared_editlinkedurl
 
         Password.UpdateLinkedURL(CInt(Request.QueryString("LinkedURLID")), URL.Text, WebUser_ID.Text, WebPassword_ID.Text)
 
-        Dim sb As String = "SaveRecord();"
-        ScriptManager.RegisterStartupScript(Me, Me.GetType(), "SaveRecordScript", sb.ToString, True)
+        ScriptManager.RegisterStartupScript(Me, Me.GetType(), "SaveRecordScript", "SaveRecord();", True)
 
     End Sub
 #End Region
